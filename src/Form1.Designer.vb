@@ -45,6 +45,7 @@ Partial Class Form1
         '
         'EntriesDataGridView
         '
+        Me.EntriesDataGridView.AllowUserToAddRows = False
         Me.EntriesDataGridView.AllowUserToResizeColumns = False
         Me.EntriesDataGridView.AllowUserToResizeRows = False
         Me.EntriesDataGridView.AutoGenerateColumns = False

@@ -52,6 +52,7 @@ Public Class Form1
         If answer = vbCancel Then
         ElseIf answer = vbOK Then
             Try
+                If EntriesDataGridView.Rows.Count = 0 Then Throw New InvalidOperationException("There are no terms to be exported.")
                 Dim data2 As String = ""
                 ' Cells also include the hidden id column, so exported lines start with the id,
                 ' the same layout that import expects.
