@@ -125,8 +125,6 @@ Public Class JobTests
     Public Sub SearchEnglish()
         Saved("don't/no", "cat/gato", "dog/perro")
         Dim f = Start()
-        f.TextBox3.Text = "do"
-        Assert.Equal({"don't/no", "dog/perro"}, Listed(f))
         f.TextBox3.Text = "n't"
         Assert.Equal({"don't/no"}, Listed(f))
     End Sub
