@@ -81,19 +81,20 @@ Public Class Form1
             Try
                 Dim data3 As String
                 Dim F As String() = New String(20) {}
-                Dim importer As StreamReader = New StreamReader("glossary.txt", Encoding.UTF8)
-                Do Until importer.Peek = -1
-                    data3 = importer.ReadLine()
-                    F = data3.Split("|"c)
-                    If Not (data3 = "") Then
-                        ' Fields fill the table's columns by position, so a line must read
-                        ' number|English|Spanish. A line with more fields than the table has
-                        ' columns throws and ends the import. Rows added before that point stay in
-                        ' the table but are written only by Save or a later cell edit.
-                        XmlDataSet.Entries.Rows.Add(F)
-                    End If
-                Loop
-                importer.Dispose()
+                Using importer As StreamReader = New StreamReader("glossary.txt", Encoding.UTF8)
+                    Do Until importer.Peek = -1
+                        data3 = importer.ReadLine()
+                        F = data3.Split("|"c)
+                        If Not (data3 = "") Then
+                            ' Fields fill the table's columns by position, so a line must read
+                            ' number|English|Spanish. A line with more fields than the table has
+                            ' columns throws and ends the import. Rows added before that point stay in
+                            ' the table but are written only by Save or a later cell edit.
+                            XmlDataSet.Entries.Rows.Add(F)
+                            Button3.BackColor = Color.LightSkyBlue
+                        End If
+                    Loop
+                End Using
             Catch ex As Exception
                 MessageBox.Show(Err.Description, "IMPORT FAILED", MessageBoxButtons.OK)
             End Try
@@ -103,8 +104,9 @@ Public Class Form1
         If RadioButton1.Checked = True Then
             ' Single quotes are doubled so the term stays one literal in the filter expression.
             ' For example, don't becomes 'don''t'. The % on both sides makes this a substring
-            ' match.
-            EntriesBindingSource.Filter = "English Like '%" & TextBox3.Text.Replace("'", "''") & "%'"
+            ' match. The Like wildcards * and % and the brackets are put in brackets, so that they
+            ' match themselves.
+            EntriesBindingSource.Filter = "English Like '%" & System.Text.RegularExpressions.Regex.Replace(TextBox3.Text.Replace("'", "''"), "[*%\[\]]", "[$0]") & "%'"
             ' The command words are recognised only while English search is selected. By this
             ' point the filter has already been set to the command text.
             If TextBox3.Text = "?" Then
@@ -255,7 +257,7 @@ Public Class Form1
                 End If
             End If
         ElseIf RadioButton2.Checked = True Then
-            EntriesBindingSource.Filter = "Spanish Like '%" & TextBox3.Text.Replace("'", "''") & "%'"
+            EntriesBindingSource.Filter = "Spanish Like '%" & System.Text.RegularExpressions.Regex.Replace(TextBox3.Text.Replace("'", "''"), "[*%\[\]]", "[$0]") & "%'"
         End If
     End Sub
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged

@@ -123,10 +123,12 @@ Public Class JobTests
 
     <Fact>
     Public Sub SearchEnglish()
-        Saved("don't/no", "cat/gato", "dog/perro")
+        Saved("don't/no", "cat/gato", "dog/perro", "100%/cien por cien", "10/diez")
         Dim f = Start()
         f.TextBox3.Text = "n't"
         Assert.Equal({"don't/no"}, Listed(f))
+        f.TextBox3.Text = "0%"
+        Assert.Equal({"100%/cien por cien"}, Listed(f))
     End Sub
 
     <Fact>
@@ -138,6 +140,8 @@ Public Class JobTests
         Assert.Equal("", f.TextBox3.Text)
         f.TextBox3.Text = "per"
         Assert.Equal({"dog/perro"}, Listed(f))
+        f.TextBox3.Text = "[a"
+        Assert.Empty(Listed(f))
     End Sub
 
     <Fact>
@@ -163,6 +167,7 @@ Public Class JobTests
         Assert.Equal({"Import Glossary", "IMPORT FAILED"}, Answering(DialogResult.OK, Sub() f.Button7.PerformClick()))
         File.WriteAllLines("glossary.txt", {"1|cat|gato", "", "2|dog|perro", "3|owl|búho"})
         Answering(DialogResult.OK, Sub() f.Button7.PerformClick())
+        Assert.Equal(Color.LightSkyBlue, f.Button3.BackColor)
         f.Button3.PerformClick()
         Assert.Equal({"cat/gato", "dog/perro", "owl/búho"}, Listed(Start()))
         File.WriteAllLines("glossary.txt", {"4|cow|vaca|x"})
