@@ -53,21 +53,21 @@ Public Class Form1
         ElseIf answer = vbOK Then
             Try
                 If EntriesDataGridView.Rows.Count = 0 Then Throw New InvalidOperationException("There are no terms to be exported.")
-                Dim data2 As String = ""
+                Dim exportText As String = ""
                 ' Cells also include the hidden id column, so exported lines start with the id,
                 ' the same layout that import expects.
                 For Each r As DataGridViewRow In EntriesDataGridView.Rows
                     For Each c As DataGridViewCell In r.Cells
                         If c.Value IsNot Nothing Then
-                            data2 &= c.FormattedValue.ToString & "|"
+                            exportText &= c.FormattedValue.ToString & "|"
                         End If
                     Next
-                    data2 = data2.Substring(0, data2.Length - 1) & Environment.NewLine.ToString
+                    exportText = exportText.Substring(0, exportText.Length - 1) & Environment.NewLine.ToString
                 Next
                 ' The export is written as UTF-8 to match the encoding that import reads.
-                Dim usascii As TextWriter = New StreamWriter("glossary_" & strDate & ".txt", False, Encoding.UTF8)
-                usascii.Write(data2)
-                usascii.Dispose()
+                Dim writer As TextWriter = New StreamWriter("glossary_" & strDate & ".txt", False, Encoding.UTF8)
+                writer.Write(exportText)
+                writer.Dispose()
             Catch ex As Exception
                 MessageBox.Show("There are no terms to be exported.", "EXPORT FAILED", MessageBoxButtons.OK)
             End Try
@@ -79,18 +79,18 @@ Public Class Form1
         If answer = vbCancel Then
         ElseIf answer = vbOK Then
             Try
-                Dim data3 As String
-                Dim F As String() = New String(20) {}
+                Dim line As String
+                Dim fields As String() = New String(20) {}
                 Using importer As StreamReader = New StreamReader("glossary.txt", Encoding.UTF8)
                     Do Until importer.Peek = -1
-                        data3 = importer.ReadLine()
-                        F = data3.Split("|"c)
-                        If Not (data3 = "") Then
+                        line = importer.ReadLine()
+                        fields = line.Split("|"c)
+                        If Not (line = "") Then
                             ' Fields fill the table's columns by position, so a line must read
                             ' number|English|Spanish. A line with more fields than the table has
                             ' columns throws and ends the import. Rows added before that point stay in
                             ' the table but are written only by Save or a later cell edit.
-                            XmlDataSet.Entries.Rows.Add(F)
+                            XmlDataSet.Entries.Rows.Add(fields)
                             Button3.BackColor = Color.LightSkyBlue
                         End If
                     Loop
@@ -136,9 +136,9 @@ Public Class Form1
                             End If
                         Loop
                         importer.Close()
-                        Dim oxero As TextWriter = New StreamWriter("glossary.txt", False, Encoding.UTF8)
-                        oxero.Write(glossary)
-                        oxero.Close()
+                        Dim writer As TextWriter = New StreamWriter("glossary.txt", False, Encoding.UTF8)
+                        writer.Write(glossary)
+                        writer.Close()
                     Catch ex As Exception
                         MessageBox.Show(Err.Description, "GLOSSARY FORMATTING FAILED", MessageBoxButtons.OK)
                     End Try
@@ -196,9 +196,9 @@ Public Class Form1
                         ' collapsing above.
                         glossary = Replace(glossary, "|" & Chr(13) & Chr(10), Chr(13) & Chr(10))
                         glossary = Replace(glossary, "| " & Chr(13) & Chr(10), Chr(13) & Chr(10))
-                        Dim oxero As TextWriter = New StreamWriter("glossary.txt", False, Encoding.UTF8)
-                        oxero.Write(glossary)
-                        oxero.Close()
+                        Dim writer As TextWriter = New StreamWriter("glossary.txt", False, Encoding.UTF8)
+                        writer.Write(glossary)
+                        writer.Close()
                     Catch ex As Exception
                         MessageBox.Show(Err.Description, "GLOSSARY FORMATTING FAILED", MessageBoxButtons.OK)
                     End Try
@@ -248,9 +248,9 @@ Public Class Form1
                         glossary = Replace(glossary, "|" & Chr(13) & Chr(10), Chr(13) & Chr(10))
                         glossary = Replace(glossary, "| " & Chr(13) & Chr(10), Chr(13) & Chr(10))
                         glossary = Replace(glossary, " : ", "|")
-                        Dim oxero As TextWriter = New StreamWriter("glossary.txt", False, Encoding.UTF8)
-                        oxero.Write(glossary)
-                        oxero.Close()
+                        Dim writer As TextWriter = New StreamWriter("glossary.txt", False, Encoding.UTF8)
+                        writer.Write(glossary)
+                        writer.Close()
                     Catch ex As Exception
                         MessageBox.Show(Err.Description, "GLOSSARY FORMATTING FAILED", MessageBoxButtons.OK)
                     End Try
