@@ -267,10 +267,9 @@ Public Class Form1
         TextBox3.Select()
     End Sub
     ''' <summary>
-    ''' This handles CellEndEdit, so the data file is rewritten after every finished cell edit
-    ''' without pressing Save.
+    ''' The data file is rewritten after every finished cell edit without pressing Save.
     ''' </summary>
-    Private Sub EntriesDataGridView_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles EntriesDataGridView.CellEndEdit
+    Private Sub EntriesDataGridView_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles EntriesDataGridView.CellEndEdit
         Button3.BackColor = Color.LightSkyBlue
         Me.Validate()
         EntriesBindingSource.EndEdit()
