@@ -1,4 +1,3 @@
-Imports System.Text.Encoding
 Imports System.Text
 Imports System.IO
 
@@ -43,10 +42,9 @@ Public Class Form1
         Button3.BackColor = Color.White
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim date1 As Date = Date.Now
         ' The file name holds only the day, and the writer does not append. A second export on the
         ' same day replaces the first.
-        Dim strDate As String = date1.ToString("ddMMMyyyy")
+        Dim strDate As String = Date.Now.ToString("ddMMMyyyy")
         Dim answer As Integer
         answer = MessageBox.Show("Export entries to glossary_" & strDate & ".txt", "Export Glossary", MessageBoxButtons.OKCancel)
         If answer = vbCancel Then
@@ -62,7 +60,7 @@ Public Class Form1
                             exportText &= c.FormattedValue.ToString & "|"
                         End If
                     Next
-                    exportText = exportText.Substring(0, exportText.Length - 1) & Environment.NewLine.ToString
+                    exportText = exportText.Substring(0, exportText.Length - 1) & Environment.NewLine
                 Next
                 ' The export is written as UTF-8 to match the encoding that import reads.
                 Dim writer As TextWriter = New StreamWriter("glossary_" & strDate & ".txt", False, Encoding.UTF8)
@@ -80,7 +78,7 @@ Public Class Form1
         ElseIf answer = vbOK Then
             Try
                 Dim line As String
-                Dim fields As String() = New String(20) {}
+                Dim fields As String()
                 Using importer As StreamReader = New StreamReader("glossary.txt", Encoding.UTF8)
                     Do Until importer.Peek = -1
                         line = importer.ReadLine()
@@ -131,7 +129,7 @@ Public Class Form1
                                 ' Every non-blank line gets a running number as its first field.
                                 ' Skipped lines use no number, so the ids run 1, 2, 3 without
                                 ' gaps.
-                                glossary = glossary & CStr(tempCnt) & "|" & tempRead & vbCrLf
+                                glossary = glossary & tempCnt & "|" & tempRead & vbCrLf
                                 tempCnt = tempCnt + 1
                             End If
                         Loop
@@ -158,7 +156,7 @@ Public Class Form1
                             tempRead = importer.ReadLine
                             tempRead = Trim(tempRead)
                             If Len(tempRead) > 0 Then
-                                glossary = glossary & CStr(tempCnt) & "|" & tempRead & vbCrLf
+                                glossary = glossary & tempCnt & "|" & tempRead & vbCrLf
                                 tempCnt = tempCnt + 1
                             End If
                         Loop
@@ -218,7 +216,7 @@ Public Class Form1
                             tempRead = importer.ReadLine
                             tempRead = Trim(tempRead)
                             If Len(tempRead) > 0 Then
-                                glossary = glossary & CStr(tempCnt) & "|" & tempRead & vbCrLf
+                                glossary = glossary & tempCnt & "|" & tempRead & vbCrLf
                                 tempCnt = tempCnt + 1
                             End If
                         Loop
