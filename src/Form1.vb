@@ -163,7 +163,7 @@ Public Class Form1
                         importer.Close()
                         ' Tabs become separators before the collapsing steps, so tab-aligned
                         ' columns end up as single pipes.
-                        glossary = Replace(glossary, Chr(9), "|")
+                        glossary = Replace(glossary, vbTab, "|")
                         ' Runs of separators are collapsed longest first, because Replace makes
                         ' one pass and never rescans its output. For example, two tabs in
                         ' "1|cat\t\tgato" become "1|cat||gato" and then "1|cat|gato". Empty
@@ -192,8 +192,8 @@ Public Class Form1
                         ' This removes a separator left at the end of a line so that import does
                         ' not see an extra empty field. It must run after the pipe and space
                         ' collapsing above.
-                        glossary = Replace(glossary, "|" & Chr(13) & Chr(10), Chr(13) & Chr(10))
-                        glossary = Replace(glossary, "| " & Chr(13) & Chr(10), Chr(13) & Chr(10))
+                        glossary = Replace(glossary, "|" & vbCrLf, vbCrLf)
+                        glossary = Replace(glossary, "| " & vbCrLf, vbCrLf)
                         Dim writer As TextWriter = New StreamWriter("glossary.txt", False, Encoding.UTF8)
                         writer.Write(glossary)
                         writer.Close()
@@ -243,8 +243,8 @@ Public Class Form1
                         glossary = Replace(glossary, Chr(32) & Chr(32) & Chr(32) & Chr(32), Chr(32))
                         glossary = Replace(glossary, Chr(32) & Chr(32) & Chr(32), Chr(32))
                         glossary = Replace(glossary, Chr(32) & Chr(32), Chr(32))
-                        glossary = Replace(glossary, "|" & Chr(13) & Chr(10), Chr(13) & Chr(10))
-                        glossary = Replace(glossary, "| " & Chr(13) & Chr(10), Chr(13) & Chr(10))
+                        glossary = Replace(glossary, "|" & vbCrLf, vbCrLf)
+                        glossary = Replace(glossary, "| " & vbCrLf, vbCrLf)
                         glossary = Replace(glossary, " : ", "|")
                         Dim writer As TextWriter = New StreamWriter("glossary.txt", False, Encoding.UTF8)
                         writer.Write(glossary)
